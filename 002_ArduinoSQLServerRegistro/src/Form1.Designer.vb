@@ -174,6 +174,7 @@ Partial Class Form1
         '
         'data
         '
+        Me.data.AllowUserToAddRows = False
         Me.data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.data.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.data.BorderStyle = System.Windows.Forms.BorderStyle.None

@@ -39,7 +39,7 @@ Public Class Form1
     'BASE DE DATOS
     Function Insertar(ByVal temp As Double, ByVal hum As Double) As Boolean
         Dim CNX As New SqlClient.SqlConnection
-        CNX.ConnectionString = "Data Source=db-host.example\SERVER2012;Initial Catalog=prueba2;User ID=sa;Password=<password>"
+        CNX.ConnectionString = My.Settings.prueba2ConnectionString
         Dim cmd As New System.Data.SqlClient.SqlCommand("INSERT INTO measurements(temp,hum) VALUES(@temp,@hum)", CNX)
         cmd.Parameters.AddWithValue("@temp", temp)
         cmd.Parameters.AddWithValue("@hum", hum)
@@ -105,7 +105,7 @@ Public Class Form1
 
         Dim retor As New DataSet
         Dim conexion As New SqlClient.SqlConnection
-        conexion.ConnectionString = "Data Source=db-host.example\SERVER2012;Initial Catalog=prueba2;User ID=sa;Password=<password>"
+        conexion.ConnectionString = My.Settings.prueba2ConnectionString
         Dim adaptador As New SqlDataAdapter("select * from measurements", conexion)
 
         Try

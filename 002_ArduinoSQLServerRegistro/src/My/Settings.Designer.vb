@@ -43,6 +43,16 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=localhost;Initial Catalog=prueba2;User ID=sa;Password=<password>")>  _
+        Public ReadOnly Property prueba2ConnectionString() As String
+            Get
+                Return CType(Me("prueba2ConnectionString"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,1 @@
+CREATE TABLE measurements (temp FLOAT, hum FLOAT);
