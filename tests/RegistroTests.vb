@@ -17,6 +17,8 @@ Public Class SqlServerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Server.Kill()
+        Server.WaitForExit()
+        Directory.Delete(Environment.CurrentDirectory, True)
     End Sub
 End Class
 

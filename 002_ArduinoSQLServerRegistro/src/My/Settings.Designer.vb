@@ -46,7 +46,6 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Data Source=localhost;Initial Catalog=prueba2;User ID=sa;Password=<password>")>  _
         Public ReadOnly Property prueba2ConnectionString() As String
             Get
