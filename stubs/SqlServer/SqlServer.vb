@@ -146,16 +146,17 @@ Module SqlServer
                     Dim rows = reader.RecordsAffected
                     If reader.FieldCount > 0 Then
                         rows = 0
+                        Dim kinds = Enumerable.Range(0, reader.FieldCount).Select(Function(i) Kind(reader, i)).ToArray()
                         w.Write(CByte(&H81)) : w.Write(CUShort(reader.FieldCount))
                         For i = 0 To reader.FieldCount - 1
-                            w.Write(0) : w.Write(CUShort(1)) : w.Write(Kind(reader, i))
-                            If Kind(reader, i) = &HE7 Then w.Write(CUShort(8000)) : w.Write(Collation) Else w.Write(CByte(8))
+                            w.Write(0) : w.Write(CUShort(1)) : w.Write(kinds(i))
+                            If kinds(i) = &HE7 Then w.Write(CUShort(8000)) : w.Write(Collation) Else w.Write(CByte(8))
                             BVarChar(w, reader.GetName(i))
                         Next
                         Do While reader.Read()
                             w.Write(CByte(&HD1))
                             For i = 0 To reader.FieldCount - 1
-                                Column(w, Kind(reader, i), reader.GetValue(i))
+                                Column(w, kinds(i), reader.GetValue(i))
                             Next
                             rows += 1
                         Loop
