@@ -63,6 +63,25 @@ Public Class RegistroTests
     End Sub
 
     <Fact>
+    Public Sub AFrameSplitAcrossTicksIsSplitOnceItsLineEnds()
+        arduino.StandardInput.Close()
+        Assert.True(WaitFor(Function() Not File.Exists("COM16")))
+        Dim board = Process.Start(New ProcessStartInfo("socat", "- PTY,link=COM16,raw,echo=0") With {
+            .UseShellExecute = False, .RedirectStandardInput = True})
+        Assert.True(WaitFor(Function() File.Exists("COM16")))
+        form.Show()
+        board.StandardInput.Write("19.75 61")
+        board.StandardInput.Flush()
+        Assert.True(WaitFor(Function() form.SerialPort1.BytesToRead > 0))
+        Assert.True(WaitFor(Function() form.SerialPort1.BytesToRead = 0))
+        board.StandardInput.Write(".20 1009." & vbCrLf)
+        board.StandardInput.Flush()
+        Assert.True(WaitFor(Function() form.txttemp.Text = "19.75"))
+        Assert.Equal("61.20", form.txthum.Text)
+        board.StandardInput.Close()
+    End Sub
+
+    <Fact>
     Public Sub GuardarDatosStoresTheReadingEveryTenSecondsUntilUnticked()
         form.Show()
         Assert.True(WaitFor(Function() form.txttemp.Text = "23.50"))

@@ -10,26 +10,34 @@ Public Class Form1
         data.DataSource = ds.Tables("measurements")
 
         ' APERTURA DEL PUERTO SERIAL
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
 
-        'ACTIVAR TEMPORIZADOR
-        timerlectura.Enabled = True
+            'ACTIVAR TEMPORIZADOR
+            timerlectura.Enabled = True
+        Catch ex As System.Exception
+            MsgBox(ex.Message, vbExclamation)
+        End Try
     End Sub
 
     'VERIFICA SI LLEGAN DATOS EN EL SERIAL
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerlectura.Tick
         Dim temperatura As String, humedad As String, presion As String
-        ' Takes whatever is buffered since the last tick, so a frame split across ticks, or
-        ' several frames run together, shifts the fixed positions.
-        cadena = SerialPort1.ReadExisting
+        ' What is buffered joins what the last tick left; only the last frame that a line end
+        ' closes is split, and the text after it waits for the next tick.
+        cadena &= SerialPort1.ReadExisting
+        Dim tramas() As String = Split(cadena, vbLf)
+        cadena = tramas(tramas.Length - 1)
+        If tramas.Length < 2 Then Exit Sub
+        Dim trama As String = tramas(tramas.Length - 2)
 
         'SEPARACIÓN DE LA VARIABLE DE ENTRADA EN LAS DISTINTAS VARIABLES DE ENTRADA HUMEDAD; TEMPERATURA Y PRESION
-        temperatura = Mid(cadena, 1, 5)
+        temperatura = Mid(trama, 1, 5)
         ' Fixed-width frame: temperature is in characters 1-5, humidity in 7-11 and a third field
         ' in 13-17, with characters 6 and 12 skipped as separators. Mid returns a shorter or empty
         ' string when the data is short, never an error.
-        humedad = Mid(cadena, 7, 5)
-        presion = Mid(cadena, 13, 5)
+        humedad = Mid(trama, 7, 5)
+        presion = Mid(trama, 13, 5)
         txttemp.Text = temperatura.Trim
         txthum.Text = humedad.Trim
 
