@@ -21,7 +21,7 @@ Public Class Form1
     End Sub
 
     'VERIFICA SI LLEGAN DATOS EN EL SERIAL
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerlectura.Tick
+    Private Sub timerlectura_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerlectura.Tick
         Dim temperatura As String, humedad As String, presion As String
         ' What is buffered joins what the last tick left; only the last frame that a line end
         ' closes is split, and the text after it waits for the next tick.
@@ -95,7 +95,7 @@ Public Class Form1
     ''' Starts together with the save timer. At 9500 against 10000 ms, each clear comes 500 ms
     ''' earlier after its save.
     ''' </summary>
-    Private Sub Timer1_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         lblmensajeguardado.Text = ""
 
     End Sub
@@ -133,7 +133,7 @@ Public Class Form1
     End Function
 
     'DESACTIVAR EL TEMPORIZADOR AL DESMARCAR CHECKBOX
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkguardarDatos.CheckedChanged
+    Private Sub chkguardarDatos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkguardarDatos.CheckedChanged
         If (chkguardarDatos.Checked = True) Then
             timerinsertardatos.Enabled = True
             Timer1.Enabled = True
