@@ -5,9 +5,7 @@ Public Class Form1
 
     'Cargar la lectura de datos durante la carga del formulario
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ds As New DataSet
-        ds = Extraerlecturas()
-        data.DataSource = ds.Tables("measurements")
+        data.DataSource = Extraerlecturas().Tables("measurements")
 
         ' APERTURA DEL PUERTO SERIAL
         Try
@@ -81,9 +79,7 @@ Public Class Form1
         End If
 
         'ACTUALIZAR MEDICIONES EN EL DATAGRID
-        Dim ds As New DataSet
-        ds = Extraerlecturas()
-        data.DataSource = ds.Tables("measurements")
+        data.DataSource = Extraerlecturas().Tables("measurements")
         ' Skips scrolling on an empty grid, where index -1 would be invalid.
         If data.Rows.Count > 0 Then
             data.FirstDisplayedScrollingRowIndex() = data.Rows.Count - 1
@@ -102,9 +98,7 @@ Public Class Form1
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ds As New DataSet
-        ds = Extraerlecturas()
-        data.DataSource = ds.Tables("measurements")
+        data.DataSource = Extraerlecturas().Tables("measurements")
 
     End Sub
 
